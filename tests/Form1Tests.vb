@@ -1,5 +1,3 @@
-Imports WindowsApplication2
-
 ' One X display serves every test, and the Set IP tests change the working directory.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -40,16 +38,16 @@ Public Class SetIPTests
         Listener.Start()
         ' Where telnet's input is a terminal, it waits until its connection is closed.
         Dim Closed As Boolean = False
-        Dim Device As New Threading.Thread(Sub()
+        Dim Acceptor As New Threading.Thread(Sub()
                                                Threading.Thread.Sleep(2000)
                                                Closed = True
                                                Listener.AcceptTcpClient().Close()
                                            End Sub) With {.IsBackground = True}
-        Device.Start()
+        Acceptor.Start()
         Dim Batch As String = ClickSetIP("127.0.0.1", "00:90:c2:01:02:03")
         ' The click returns once the batch has ended, so its last telnet has reached the listener.
         Assert.True(Listener.Pending() OrElse Closed)
-        Assert.True(Device.Join(10000))
+        Assert.True(Acceptor.Join(10000))
         Listener.Stop()
         Dim Commands As String() = {"arp -a", "arp -d", "arp -s 127.0.0.1 00:90:c2:01:02:03", "telnet 127.0.0.1 17001", "telnet 127.0.0.1 17000"}
         Assert.Equal(String.Concat(Commands.Select(Function(Command) Command.PadRight(49) & vbCrLf)), File.ReadAllText(Batch))
