@@ -14,7 +14,6 @@ Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim ARPpA, ARPdA, ARPsA, telnetA, telnetB As String
-        Dim CR As String = Chr(13) + Chr(10) ' carriage return/line feed chars
         Dim IPaddr, MAC As String
         ' get IP addr and MAC addr from controls on form
         IPaddr = tbxIP.Text
@@ -46,11 +45,11 @@ Public Class Form1
         FileOpen(1, BatchName, OpenMode.Random, OpenAccess.Write, OpenShare.Shared, 51)
         ' Each record is 51 bytes, 49 padded characters plus CR LF, so every command fills exactly
         ' one record; True writes the string without a length prefix.
-        FilePut(1, ARPpA + CR, 1, True) ' line 1 
-        FilePut(1, ARPdA + CR, 2, True) ' line 2 
-        FilePut(1, ARPsA + CR, 3, True) ' line 3 
-        FilePut(1, telnetA + CR, 4, True) ' line 4 
-        FilePut(1, telnetB + CR, 5, True) ' line 5 
+        FilePut(1, ARPpA + vbCrLf, 1, True) ' line 1 
+        FilePut(1, ARPdA + vbCrLf, 2, True) ' line 2 
+        FilePut(1, ARPsA + vbCrLf, 3, True) ' line 3 
+        FilePut(1, telnetA + vbCrLf, 4, True) ' line 4 
+        FilePut(1, telnetB + vbCrLf, 5, True) ' line 5 
         FileClose(1)
         CommandB = "c:\brg.bat"
         ' Blocks the form until the batch exits; the second telnet session starts only after the
