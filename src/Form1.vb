@@ -39,8 +39,6 @@ Public Class Form1
         telnetB = ("telnet " & IPaddr & " " & "17000")
         telnetB = telnetB.PadRight(49)
         goto_statement = ("pause").PadRight(49)
-        Dim CommandB As String
-        ' set up shell prog to invoke batch files
         ' create brg.bat
         FileOpen(1, BatchName, OpenMode.Random, OpenAccess.Write, OpenShare.Shared, 51)
         ' Each record is 51 bytes, 49 padded characters plus CR LF, so every command fills exactly
@@ -51,10 +49,9 @@ Public Class Form1
         FilePut(1, telnetA + vbCrLf, 4, True) ' line 4 
         FilePut(1, telnetB + vbCrLf, 5, True) ' line 5 
         FileClose(1)
-        CommandB = "c:\brg.bat"
         ' Blocks the form until the batch exits; the second telnet session starts only after the
         ' first closes.
-        Shell(CommandB, AppWinStyle.NormalFocus, True) ' commandB is brg.bat
+        Shell(BatchName, AppWinStyle.NormalFocus, True)
     End Sub
 
     ''' <summary>
