@@ -24,7 +24,6 @@ Public Class Form1
             Exit Sub
         End If
         ' create 1 batch file
-        Dim goto_statement As String
         ' set filename for batch
         Dim BatchName As String = "c:\brg.bat"
         ' build arp statements
@@ -38,7 +37,6 @@ Public Class Form1
         telnetA = telnetA.PadRight(49)
         telnetB = ("telnet " & IPaddr & " " & "17000")
         telnetB = telnetB.PadRight(49)
-        goto_statement = ("pause").PadRight(49)
         ' create brg.bat
         FileOpen(1, BatchName, OpenMode.Random, OpenAccess.Write, OpenShare.Shared, 51)
         ' Each record is 51 bytes, 49 padded characters plus CR LF, so every command fills exactly
